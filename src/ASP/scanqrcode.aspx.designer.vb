@@ -3,6 +3,7 @@ Namespace ASP
     <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class passwords_shared_scanqrcode_aspx
         Inherits Global.passwords_shared_scanqrcode
+        Implements Global.System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
@@ -138,9 +139,9 @@ Namespace ASP
         End Function
 
         Private Sub __RenderRadScriptBlock1(ByVal __w As Global.System.Web.UI.HtmlTextWriter, ByVal parameterContainer As Global.System.Web.UI.Control)
-            Me.WriteUTF8ResourceString(__w, 0, 1096, True)
+            Me.WriteUTF8ResourceString(__w, 0, 1369, True)
             __w.Write(RadButton1.ClientID)
-            Me.WriteUTF8ResourceString(__w, 1096, 735, True)
+            Me.WriteUTF8ResourceString(__w, 1369, 588, True)
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>

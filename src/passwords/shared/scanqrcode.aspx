@@ -92,6 +92,11 @@
             }
 
 
+            function fileUploaded(sender, args) {
+                document.getElementById("<%= RadButton1.ClientID %>").click();
+            }
+
+
             function SetWindowSize() {
                 var width = parseInt($("#MainPanel").css('min-width')) + 60;
 
@@ -101,6 +106,12 @@
 
     
             function Cancel_Window() {
+                var window = parent.GetRadWindow();
+                window.close();
+            }
+
+
+            function Close_Window() {
                 var window = parent.GetRadWindow();
                 window.close();
             }
