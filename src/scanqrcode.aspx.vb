@@ -18,7 +18,7 @@ Partial Class passwords_shared_scanqrcode
         Dim CompleteFileName As String
 
         'Process e.file
-        Dim baseDirectory As String = System.Web.HttpContext.Current.Server.MapPath("\") & "\"
+        Dim baseDirectory As String = System.Web.HttpContext.Current.Server.MapPath("~/") & "\"
 
         CompleteFileName = e.File().FileName
         ' The button click arrives in a later request, so the name is kept in session until then.
@@ -32,7 +32,7 @@ Partial Class passwords_shared_scanqrcode
 
     Public Sub ReadQRCode(FileName As String)
         ' Read file then to GetImageCopy
-        Dim baseDirectory As String = System.Web.HttpContext.Current.Server.MapPath("\") & "\"
+        Dim baseDirectory As String = System.Web.HttpContext.Current.Server.MapPath("~/") & "\"
 
         Dim CompleteFileName As String = ResolveUploadPath(baseDirectory & "upload\", FileName)
 
@@ -43,7 +43,8 @@ Partial Class passwords_shared_scanqrcode
         End If
 
         Dim myReader As ZXing.IBarcodeReader = New ZXing.BarcodeReader()
-        Dim loBarCode As Object = myReader.Decode(GetImageCopy(CompleteFileName))
+        Dim QRImage As System.Drawing.Bitmap = GetImageCopy(CompleteFileName)
+        Dim loBarCode As Object = If(QRImage Is Nothing, Nothing, myReader.Decode(QRImage))
 
         Dim OTPUri As String
         Dim ValidQRCode As Boolean
