@@ -1,11 +1,13 @@
 #!/usr/bin/env bash
 # Builds the page and serves it: Mono's ASP.NET under fastcgi-mono-server4 (standing in for IIS),
-# with nginx in front on 127.0.0.1:$PORT (8080 when unset). Ctrl-C stops both.
+# with nginx in front on 127.0.0.1:$PORT (8080 when unset), and jQuery from npm. Ctrl-C stops both.
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
 port=${PORT:-8080}
 dotnet build "$root/src/App.vbproj" -v q -nologo >&2
-mkdir -p "$root/src/upload"
+mkdir -p "$root/src/upload" "$root/src/App_JScript"
+npm install --prefix "$root" --no-audit --no-fund --silent >&2
+cp "$root/node_modules/jquery/dist/jquery.min.js" "$root/src/App_JScript/jquery-3.4.1.min.js"
 tmp=$(mktemp -d)
 trap 'exit' INT TERM
 trap 'kill $(jobs -p) 2>/dev/null; wait; rm -rf "$tmp"' EXIT

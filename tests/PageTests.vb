@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
 Imports System.Net.Http
@@ -43,6 +44,19 @@ Public Class PageTests
             Assert.Equal(HttpStatusCode.Unauthorized, response.StatusCode)
             Assert.Contains("has expired", response.Content.ReadAsStringAsync().Result)
         End Using
+    End Sub
+
+    ' Headless Chromium loads the example opener; the page's SetWindowSize sizes its frame to the
+    ' panel's min-width from the site's styling, plus 60, and to the form's height.
+    <Fact>
+    Public Sub OpenerFrameGetsTheSizeThePageMeasured()
+        Dim args As String = "--headless --no-sandbox --disable-gpu --disable-quic --no-first-run --disable-background-networking " &
+            "--disable-component-update --disable-sync --user-data-dir=" & Directory.CreateTempSubdirectory().FullName &
+            " --virtual-time-budget=10000 --dump-dom " & Page.Url.Replace("passwords/shared/scanqrcode.aspx", "opener.html")
+        Dim browser As Process = Process.Start(New ProcessStartInfo("chromium", args) With {.RedirectStandardOutput = True})
+        Dim dom As String = browser.StandardOutput.ReadToEnd()
+        browser.WaitForExit()
+        Assert.Matches("<iframe id=""ScanQRCode""[^>]* style=""width: 660px; height: [1-9][0-9]*px;""", dom)
     End Sub
 
 End Class
