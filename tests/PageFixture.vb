@@ -38,7 +38,8 @@ Public Class PageFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Server.Kill(True)
+        ' The start script stops what it started, and removes its temp folder, on SIGTERM.
+        Process.Start("kill", Server.Id.ToString()).WaitForExit()
         Server.WaitForExit()
     End Sub
 End Class

@@ -50,12 +50,14 @@ Public Class PageTests
     ' panel's min-width from the site's styling, plus 60, and to the form's height.
     <Fact>
     Public Sub OpenerFrameGetsTheSizeThePageMeasured()
+        Dim profile As String = Directory.CreateTempSubdirectory().FullName
         Dim args As String = "--headless --no-sandbox --disable-gpu --disable-quic --no-first-run --disable-background-networking " &
-            "--disable-component-update --disable-sync --user-data-dir=" & Directory.CreateTempSubdirectory().FullName &
+            "--disable-component-update --disable-sync --user-data-dir=" & profile &
             " --virtual-time-budget=10000 --dump-dom " & Page.Url.Replace("passwords/shared/scanqrcode.aspx", "opener.html")
         Dim browser As Process = Process.Start(New ProcessStartInfo("chromium", args) With {.RedirectStandardOutput = True})
         Dim dom As String = browser.StandardOutput.ReadToEnd()
         browser.WaitForExit()
+        Directory.Delete(profile, True)
         Assert.Matches("<iframe id=""ScanQRCode""[^>]* style=""width: 660px; height: [1-9][0-9]*px;""", dom)
     End Sub
 
