@@ -15,14 +15,9 @@ Partial Class passwords_shared_scanqrcode
     End Sub
 
     Public Sub RadAsyncUpload1_FileUploaded(sender As Object, e As FileUploadedEventArgs) Handles RadAsyncUpload1.FileUploaded
-        Dim CompleteFileName As String
-
         'Process e.file
-        Dim baseDirectory As String = System.Web.HttpContext.Current.Server.MapPath("~/") & "\"
-
-        CompleteFileName = e.File().FileName
         ' The button click arrives in a later request, so the name is kept in session until then.
-        Session("MyFileName") = CompleteFileName
+        Session("MyFileName") = e.File.FileName
     End Sub
 
     Private Sub RadButton1_Click(sender As Object, e As EventArgs) Handles RadButton1.Click
@@ -44,13 +39,13 @@ Partial Class passwords_shared_scanqrcode
 
         Dim myReader As ZXing.IBarcodeReader = New ZXing.BarcodeReader()
         Dim QRImage As System.Drawing.Bitmap = GetImageCopy(CompleteFileName)
-        Dim loBarCode As Object = If(QRImage Is Nothing, Nothing, myReader.Decode(QRImage))
+        Dim loBarCode As ZXing.Result = If(QRImage Is Nothing, Nothing, myReader.Decode(QRImage))
 
         Dim OTPUri As String
         Dim ValidQRCode As Boolean
 
         If IsNothing(loBarCode) = False Then
-            OTPUri = CStr(loBarCode.Text)
+            OTPUri = loBarCode.Text
             ValidQRCode = IsValidQRCode(OTPUri)
 
             ' The upload is deleted and the session name cleared on every decoded result, valid or
@@ -64,9 +59,7 @@ Partial Class passwords_shared_scanqrcode
                 ' The session value is set before the close script is registered.
                 Session("OTPUri") = OTPUri
 
-                Dim ScriptString2 As String
-                ScriptString2 = "Close_Window();"
-                ScriptManager.RegisterStartupScript(Page, [GetType](), "CloseMyWindow", ScriptString2.ToString(), True)
+                ScriptManager.RegisterStartupScript(Page, [GetType](), "CloseMyWindow", "Close_Window();", True)
             Else
                 RadAjaxManager1.Alert("The uploaded image does not appear to be a valid QR Code. Please try again.")
             End If
