@@ -118,15 +118,15 @@ Partial Class passwords_shared_scanqrcode
         otpMatch = Regex.Match(QROutput, "otpauth://([^/]+)/([^?]+)\?(.*)", RegexOptions.IgnoreCase)
 
         If otpMatch.Success Then
-            Dim reslt As System.Collections.Specialized.NameValueCollection = System.Web.HttpUtility.ParseQueryString(otpMatch.Groups(3).Value)
+            Dim parameters As System.Collections.Specialized.NameValueCollection = System.Web.HttpUtility.ParseQueryString(otpMatch.Groups(3).Value)
 
             ' Use the request query string parser and its escaping handling.
-            Dim secret As String = reslt.Item("secret")
+            Dim secret As String = parameters.Item("secret")
             If Not String.IsNullOrEmpty(secret) Then
                 HasSecret = True
             End If
 
-            Dim issuer As String = reslt.Item("issuer")
+            Dim issuer As String = parameters.Item("issuer")
             If Not String.IsNullOrEmpty(issuer) Then
                 HasIssuer = True
             Else
