@@ -329,8 +329,7 @@ Namespace ASP
             Dim button As Global.System.Web.UI.WebControls.Button
             Dim closingLiteral As Global.System.Web.UI.LiteralControl
             Dim parser As Global.System.Web.UI.IParserAccessor
-            Dim width As New Global.System.Web.UI.WebControls.Unit(100.0R, Global.System.Web.UI.WebControls.UnitType.Percentage)
-            panel.Width = width
+            panel.Width = New Global.System.Web.UI.WebControls.Unit(100.0R, Global.System.Web.UI.WebControls.UnitType.Percentage)
             panel.CssClass = "mainPanel"
             CType(panel, Global.System.Web.UI.IAttributeAccessor).SetAttribute("Style", "overflow: auto;")
             openingLiteral = Me.__BuildControl__control12()
